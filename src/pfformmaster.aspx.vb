@@ -176,7 +176,7 @@ Public Class PF_PFFormMaster
         Try
             Dim FBDetailList As New List(Of FeedBackFormDetlDto)
             Dim FBDetailObj As FeedBackFormDetlDto
-            Me._dt = Me._fbFormBLL.GetFeedBackFormMaster("A.FB_SLNO=" + CLng(ddlFormName.SelectedItem.Value).ToString() + "AND B.PFOP_SLNO= " + CLng(hdnOptionSlNo.Value).ToString() + " AND B.GR_CODE=" + CLng(ddlGroup.SelectedItem.Value).ToString() + " AND B.SG_CODE=" + CLng(ddlSubGroup.SelectedItem.Value).ToString() + "", "", "", "")
+            Me._dt = Me._fbFormBLL.GetFeedBackFormMaster("A.FB_SLNO=" + CLng(ddlFormName.SelectedItem.Value).ToString() + " AND B.PFOP_SLNO= " + CLng(hdnOptionSlNo.Value).ToString() + " AND B.GR_CODE=" + CLng(ddlGroup.SelectedItem.Value).ToString() + " AND B.SG_CODE=" + CLng(ddlSubGroup.SelectedItem.Value).ToString() + "", "", "", "")
             If Me._dt.Rows.Count = 0 And Not IsNothing(Me._dt) Then
 
                 FBDetailObj = New FeedBackFormDetlDto

@@ -11,6 +11,7 @@ Imports System.Web.UI.WebControls
 Namespace ASP
 Public Class pf_pfformmaster_aspx
     Inherits Global.PF_PFFormMaster
+    Implements System.Web.SessionState.IRequiresSessionState
 
     Private Shared __initialized As Boolean
     Private Shared __stringResource As Object

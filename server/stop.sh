@@ -1,0 +1,7 @@
+#!/usr/bin/env bash
+# Stops the nginx and fastcgi-mono-server4 that server/start.sh started.
+RUN=$(cd "$(dirname "$0")/.." && pwd)/.run
+[ -f "$RUN/nginx.pid" ] && kill "$(cat "$RUN/nginx.pid")" 2>/dev/null
+[ -f "$RUN/fastcgi.pid" ] && kill "$(cat "$RUN/fastcgi.pid")" 2>/dev/null
+rm -f "$RUN/nginx.pid" "$RUN/fastcgi.pid"
+exit 0
