@@ -6,11 +6,11 @@ Imports Xunit
 ''' "Cleanliness of the room" and 4 "Response to the call bell".</summary>
 Public Class FormMasterTests
     ''' <summary>Adds a form through GetSaved, reopens the page, and gives the form's FB_SLNO.</summary>
-    Private Shared Function NewForm(site As Site, ByRef name As String) As String
-        name = "Form " & Guid.NewGuid().ToString("N").Substring(0, 8)
+    Private Shared Function NewForm(site As Site) As (Name As String, SlNo As String)
+        Dim name As String = "Form " & Guid.NewGuid().ToString("N").Substring(0, 8)
         site.GetSaved(name, name.Substring(5), "Y", "0", "0")
         site.Open(Site.Page)
-        Return site.ValueOf("ddlFormName", name)
+        Return (name, site.ValueOf("ddlFormName", name))
     End Function
 
     ''' <summary>Picks the form, group 2 and sub group 3, and adds option 3 under them.</summary>
@@ -23,9 +23,8 @@ Public Class FormMasterTests
 
     <Fact>
     Public Sub Job1_SignedInPageListsFormsAndGroups()
-        Dim name As String = Nothing
         Dim site As Site = Site.SignedIn()
-        NewForm(site, name)
+        Dim name As String = NewForm(site).Name
         Assert.Contains(name, site.Options("ddlFormName"))
         Assert.Contains(name, site.Options("ddlFormlist"))
         Assert.Equal({"--Select Group--", "Admission", "Discharge", "Nursing Care"}, site.Options("ddlGroup"))
@@ -40,26 +39,24 @@ Public Class FormMasterTests
 
     <Fact>
     Public Sub Job2_FormFromTheAddressIsPickedAndShown()
-        Dim name As String = Nothing
         Dim site As Site = Site.SignedIn()
-        Dim slNo As String = NewForm(site, name)
-        site.Open(Site.Page & "?fbSlNo=" & slNo)
-        Assert.Equal(slNo, site.Selected("ddlFormName"))
+        Dim form = NewForm(site)
+        site.Open(Site.Page & "?fbSlNo=" & form.SlNo)
+        Assert.Equal(form.SlNo, site.Selected("ddlFormName"))
         Assert.Contains("There is no Questions.", site.Html)
     End Sub
 
     <Fact>
     Public Sub Job3_PickingAFormShowsItsGridWithGroupsOnce()
-        Dim name As String = Nothing
         Dim site As Site = Site.SignedIn()
-        Dim slNo As String = NewForm(site, name)
-        site.PostBack("ddlFormName", "ddlFormName=" & slNo)
+        Dim form = NewForm(site)
+        site.PostBack("ddlFormName", "ddlFormName=" & form.SlNo)
         Assert.Contains("There is no Questions.", site.Html)
         Assert.Contains("enableControls();", site.Html)
-        AddOption(site, slNo, "3")
+        AddOption(site, form.SlNo, "3")
         site.PostBack("btnAdd", "hdnOptionSlNo=4", "txtOptions=typed")
         site.Open(Site.Page)
-        site.PostBack("ddlFormName", "ddlFormName=" & slNo)
+        site.PostBack("ddlFormName", "ddlFormName=" & form.SlNo)
         Assert.Equal(1, site.GridCells("Nursing Care"))
         Assert.Equal(1, site.GridCells("Ward"))
         Assert.Equal(1, site.GridCells("Response to the call bell"))
@@ -68,10 +65,9 @@ Public Class FormMasterTests
 
     <Fact>
     Public Sub Job4_PickingAGroupFillsItsSubGroupsAndASubGroupReloadsTheGrid()
-        Dim name As String = Nothing
         Dim site As Site = Site.SignedIn()
-        Dim slNo As String = NewForm(site, name)
-        site.PostBack("ddlFormName", "ddlFormName=" & slNo)
+        Dim form = NewForm(site)
+        site.PostBack("ddlFormName", "ddlFormName=" & form.SlNo)
         site.PostBack("ddlGroup", "ddlGroup=2")
         Assert.Equal({"--Select SubGroup--", "Attention", "Ward"}, site.Options("ddlSubGroup"))
         site.PostBack("ddlSubGroup", "ddlSubGroup=4")
@@ -81,18 +77,16 @@ Public Class FormMasterTests
 
     <Fact>
     Public Sub Job5_AnOptionChosenIsAddedUnderTheGroupAndSubGroup()
-        Dim name As String = Nothing
         Dim site As Site = Site.SignedIn()
-        AddOption(site, NewForm(site, name), "3")
+        AddOption(site, NewForm(site).SlNo, "3")
         Assert.Equal(1, site.GridCells("Cleanliness of the room"))
         Assert.Equal(1, site.GridCells("Ward"))
     End Sub
 
     <Fact>
     Public Sub AnOptionAlreadyEnteredOrNoneChosenIsNotAdded()
-        Dim name As String = Nothing
         Dim site As Site = Site.SignedIn()
-        AddOption(site, NewForm(site, name), "3")
+        AddOption(site, NewForm(site).SlNo, "3")
         site.PostBack("btnAdd", "hdnOptionSlNo=3", "txtOptions=typed")
         Assert.Contains("ShowError('Warning','Option Already Entered');", site.Html)
         site.PostBack("btnAdd", "hdnOptionSlNo=", "txtOptions=typed")
@@ -104,9 +98,8 @@ Public Class FormMasterTests
 
     <Fact>
     Public Sub Job6_TheImageButtonFlipsAnOptionsStatus()
-        Dim name As String = Nothing
         Dim site As Site = Site.SignedIn()
-        AddOption(site, NewForm(site, name), "3")
+        AddOption(site, NewForm(site).SlNo, "3")
         Dim button As String = Regex.Match(site.Html, "type=""image"" name=""([^""]*)""").Groups(1).Value
         Assert.Equal(1, site.GridCells("Active"))
         site.PostBack("", button & ".x=5", button & ".y=5")
@@ -128,9 +121,8 @@ Public Class FormMasterTests
 
     <Fact>
     Public Sub ATakenFormNameOrShortNameIsRefused()
-        Dim name As String = Nothing
         Dim site As Site = Site.SignedIn()
-        NewForm(site, name)
+        Dim name As String = NewForm(site).Name
         Assert.Equal("0", site.GetSaved(name, "other", "Y", "0", "0")("PENDING"))
         Assert.Equal("1", site.GetSaved("Other " & name, name.Substring(5), "Y", "0", "0")("PENDING"))
         site.Open(Site.Page)
@@ -139,13 +131,12 @@ Public Class FormMasterTests
 
     <Fact>
     Public Sub Job8_AFormIsLoadedForEditAndUpdated()
-        Dim name As String = Nothing
         Dim site As Site = Site.SignedIn()
-        Dim slNo As String = NewForm(site, name)
-        Dim loaded As Dictionary(Of String, String) = site.GetSaved("", "", "", "1", slNo)
-        Assert.Equal({name, name.Substring(5), "1"}, {loaded("FORMNAME"), loaded("SHORTNAME"), loaded("ACTIVE")})
-        Assert.Equal("2", site.GetSaved(name & " v2", "v2", "N", "0", slNo)("STATUS"))
-        loaded = site.GetSaved("", "", "", "1", slNo)
-        Assert.Equal({name & " v2", "v2", "0"}, {loaded("FORMNAME"), loaded("SHORTNAME"), loaded("ACTIVE")})
+        Dim form = NewForm(site)
+        Dim loaded As Dictionary(Of String, String) = site.GetSaved("", "", "", "1", form.SlNo)
+        Assert.Equal({form.Name, form.Name.Substring(5), "1"}, {loaded("FORMNAME"), loaded("SHORTNAME"), loaded("ACTIVE")})
+        Assert.Equal("2", site.GetSaved(form.Name & " v2", "v2", "N", "0", form.SlNo)("STATUS"))
+        loaded = site.GetSaved("", "", "", "1", form.SlNo)
+        Assert.Equal({form.Name & " v2", "v2", "0"}, {loaded("FORMNAME"), loaded("SHORTNAME"), loaded("ACTIVE")})
     End Sub
 End Class
