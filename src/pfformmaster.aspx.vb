@@ -46,7 +46,6 @@ Public Class PF_PFFormMaster
     Dim _dt As New System.Data.DataTable
     Dim _genFun As New GenFunction
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim GenFun As New GenFunction
         If Not IsPostBack Then
             Me._genFun.CheckSession()
             hdnUsercode.Value = Session("UserCode").ToString()
@@ -251,7 +250,6 @@ Public Class PF_PFFormMaster
 
     Protected Sub grdOptions_RowCommand(ByVal sender As Object, ByVal e As GridViewCommandEventArgs) Handles grdOptions.RowCommand
         Try
-            Dim index As Int64 = Convert.ToInt32(e.CommandArgument)
             If e.CommandName = "img" Then
                 If ddlFormName.SelectedIndex > 0 Then
                     Me._pfFormDetDto.Order = Convert.ToInt32(e.CommandArgument)
