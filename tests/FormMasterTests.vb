@@ -22,7 +22,7 @@ Public Class FormMasterTests
     End Sub
 
     <Fact>
-    Public Sub Job1_SignedInPageListsFormsAndGroups()
+    Public Sub SignedInPageListsFormsAndGroups()
         Dim site As Site = Site.SignedIn()
         Dim name As String = NewForm(site).Name
         Assert.Contains(name, site.Options("ddlFormName"))
@@ -38,7 +38,7 @@ Public Class FormMasterTests
     End Sub
 
     <Fact>
-    Public Sub Job2_FormFromTheAddressIsPickedAndShown()
+    Public Sub FormFromTheAddressIsPickedAndShown()
         Dim site As Site = Site.SignedIn()
         Dim form = NewForm(site)
         site.Open(Site.Page & "?fbSlNo=" & form.SlNo)
@@ -47,7 +47,7 @@ Public Class FormMasterTests
     End Sub
 
     <Fact>
-    Public Sub Job3_PickingAFormShowsItsGridWithGroupsOnce()
+    Public Sub PickingAFormShowsItsGridWithGroupsOnce()
         Dim site As Site = Site.SignedIn()
         Dim form = NewForm(site)
         site.PostBack("ddlFormName", "ddlFormName=" & form.SlNo)
@@ -64,7 +64,7 @@ Public Class FormMasterTests
     End Sub
 
     <Fact>
-    Public Sub Job4_PickingAGroupFillsItsSubGroupsAndASubGroupReloadsTheGrid()
+    Public Sub PickingAGroupFillsItsSubGroupsAndASubGroupReloadsTheGrid()
         Dim site As Site = Site.SignedIn()
         Dim form = NewForm(site)
         site.PostBack("ddlFormName", "ddlFormName=" & form.SlNo)
@@ -76,7 +76,7 @@ Public Class FormMasterTests
     End Sub
 
     <Fact>
-    Public Sub Job5_AnOptionChosenIsAddedUnderTheGroupAndSubGroup()
+    Public Sub AnOptionChosenIsAddedUnderTheGroupAndSubGroup()
         Dim site As Site = Site.SignedIn()
         AddOption(site, NewForm(site).SlNo, "3")
         Assert.Equal(1, site.GridCells("Cleanliness of the room"))
@@ -97,7 +97,7 @@ Public Class FormMasterTests
     End Sub
 
     <Fact>
-    Public Sub Job6_TheImageButtonFlipsAnOptionsStatus()
+    Public Sub TheImageButtonFlipsAnOptionsStatus()
         Dim site As Site = Site.SignedIn()
         AddOption(site, NewForm(site).SlNo, "3")
         Dim button As String = Regex.Match(site.Html, "type=""image"" name=""([^""]*)""").Groups(1).Value
@@ -110,7 +110,7 @@ Public Class FormMasterTests
     End Sub
 
     <Fact>
-    Public Sub Job7_ANewFormIsSavedAndListedAfterTheReload()
+    Public Sub ANewFormIsSavedAndListedAfterTheReload()
         Dim site As Site = Site.SignedIn()
         Dim name As String = "Form " & Guid.NewGuid().ToString("N").Substring(0, 8)
         Assert.Equal("1", site.GetSaved(name, name.Substring(5), "Y", "0", "0")("STATUS"))
@@ -130,7 +130,7 @@ Public Class FormMasterTests
     End Sub
 
     <Fact>
-    Public Sub Job8_AFormIsLoadedForEditAndUpdated()
+    Public Sub AFormIsLoadedForEditAndUpdated()
         Dim site As Site = Site.SignedIn()
         Dim form = NewForm(site)
         Dim loaded As Dictionary(Of String, String) = site.GetSaved("", "", "", "1", form.SlNo)
