@@ -21,7 +21,7 @@ nohup fastcgi-mono-server4 /applications=/:"$ROOT" /socket=tcp:127.0.0.1:"$FCGI_
 echo $! > "$RUN/fastcgi.pid"
 nginx -p "$RUN" -c "$RUN/nginx.conf"
 for _ in $(seq 60); do
-    curl -s -o /dev/null "http://127.0.0.1:$PORT/stubs/SignIn.ashx" && break
+    curl -sf -o /dev/null "http://127.0.0.1:$PORT/stubs/SignIn.ashx" && break
     sleep 1
 done
 echo "Open http://127.0.0.1:$PORT/stubs/SignIn.ashx to sign in; the page is http://127.0.0.1:$PORT/PF/PFFormMaster.aspx"
